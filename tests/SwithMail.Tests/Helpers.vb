@@ -112,4 +112,11 @@ Module Mailbox
         Loop While Now < until
         Return Nothing
     End Function
+
+    ''' <summary>
+    ''' The text of quoted-printable parts, decoded (the Maildir stores its lines ended by LF).
+    ''' </summary>
+    Function Unquote(message As String) As String
+        Return Text.RegularExpressions.Regex.Replace(message.Replace("=" & vbLf, ""), "=([0-9A-F]{2})", Function(m) ChrW(Convert.ToInt32(m.Groups(1).Value, 16)))
+    End Function
 End Module
