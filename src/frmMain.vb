@@ -1095,9 +1095,11 @@ ByVal num_backups As Integer)
             File.AppendAllText(file_name, new_text & vbCrLf)
         Catch ex As Exception
 
-            ' Any logging failure sets up the message window text and then ends the whole program.
+            ' Any logging failure shows the message window and waits on it; the program ends when it
+            ' is closed, by its OK button, by its countdown or by the user.
             frmMsgBox.TextToShow = ex.Message & vbNewLine & vbNewLine & "The program will end when this window is closed."
             frmMsgBox.TitleToShow = "Error - Path to Log File not found."
+            frmMsgBox.ShowDialog()
             End
         End Try
 

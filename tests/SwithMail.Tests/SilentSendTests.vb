@@ -109,4 +109,21 @@ Public Class SilentSendTests
             Assert.Matches("^\S+ \S+ - Failure - SendTo: .* - Subject: """ & id & """.* - \S.*", File.ReadAllText(Path.Combine(dir, "failed.log")))
         Next
     End Sub
+
+    <Fact>
+    Public Sub LogPathNotFoundShowsTheErrorWindowUntilTheCountdownEnds()
+        Dim dir As String = Program.NewWorkDir()
+        Dim id As String = Token()
+        Using p As Process = Program.Start(dir, "/s /from a@example.com /to b@example.com /sub " & id & " /b body /l nofolder/mail.log " & Mailbox.Server)
+            Assert.NotNull(Mailbox.Find(id))
+            Threading.Thread.Sleep(3000)
+            Dim xwininfo As New ProcessStartInfo("xwininfo", "-root -tree") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+            Dim windows As String = Process.Start(xwininfo).StandardOutput.ReadToEnd()
+            Assert.False(p.HasExited)
+            Assert.Contains("""Error - Path to Log File not found."":", windows)
+            Assert.Matches("""[^""]*nofolder/mail.log[^""]*""[.]\s+The program will end when this window is closed.", windows)
+            ' The countdown (frmMsgBox.SecondsToWait, 10 seconds) ends the program.
+            Assert.True(p.WaitForExit(15000))
+        End Using
+    End Sub
 End Class
