@@ -14,8 +14,8 @@ Class clsCheckForUpdate
 
         Try
 
-            ' Create a URL for the specific file
-            Dim strURL As String = "https://www.sellera.com/downloads/SwithMail/version.html"
+            ' The URL of the file that holds the latest version, from the application settings
+            Dim strURL As String = My.Settings.UpdateCheckURL
             Dim request As HttpWebRequest = HttpWebRequest.Create(strURL.ToString)
             Dim response As HttpWebResponse = request.GetResponse()
 

@@ -60,6 +60,15 @@ Namespace My
                 Me("PathToLastXML") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.sellera.com/downloads/SwithMail/version.html")> _
+        Public ReadOnly Property UpdateCheckURL() As String
+            Get
+                Return CType(Me("UpdateCheckURL"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
