@@ -449,14 +449,6 @@ Public Class frmSetSettings
     Private Sub sLoadXML(ByVal filePath As String)
         Try
             Dim ObsPassword As Boolean = False
-            ' Selecting Custom first re-enables server, port and SSL, which the preset radio
-            ' handlers disable. It does not change their text, so the values loaded below stay
-            ' editable.
-            radCustom.Checked = True
-            ' Starts unchecked so a file whose Username is empty or absent leaves the username box
-            ' disabled.
-            cbxDifUsername.Checked = False
-
             Dim doc As New Xml.XmlDocument 'Create a new xml doc
             ' With no resolver, loading does not fetch external DTDs or entities that the file
             ' refers to.
@@ -474,6 +466,14 @@ Public Class frmSetSettings
                      "Not a SwithMail settings file.")
 
             Else
+                ' Selecting Custom first re-enables server, port and SSL, which the preset radio
+                ' handlers disable. It does not change their text, so the values loaded below stay
+                ' editable.
+                radCustom.Checked = True
+                ' Starts unchecked so a file whose Username is empty or absent leaves the username
+                ' box disabled.
+                cbxDifUsername.Checked = False
+
                 ' A tag missing from the file leaves its field unchanged, not cleared.
                 elemList = doc.GetElementsByTagName("FromName")
                 For Each elem As Xml.XmlElement In elemList
