@@ -29,10 +29,9 @@ Module Ui
     End Sub
 
     ''' <summary>
-    ''' Answers the modal windows that open on this thread from now on, in order: a DialogResult
-    ''' closes the window with it, an Action(Of Form) handles it. Windows past the last answer are
-    ''' cancelled. The list returned gets what each window showed: its title and, for a message
-    ''' box, its text.
+    ''' Answers the next modal windows that open on this thread, in order: a DialogResult closes
+    ''' the window with it, an Action(Of Form) handles it. The list returned gets what each window
+    ''' showed: its title and, for a message box, its text.
     ''' </summary>
     Function Answer(ParamArray answers() As Object) As List(Of String)
         Dim shown As New List(Of String)
@@ -46,7 +45,8 @@ Module Ui
                 seen.Add(modal)
                 Dim text As FieldInfo = modal.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 shown.Add(modal.Text & If(text Is Nothing, "", ": " & CStr(text.GetValue(modal))))
-                Dim reply As Object = If(pending.Count > 0, pending.Dequeue(), DialogResult.Cancel)
+                Dim reply As Object = pending.Dequeue()
+                If pending.Count = 0 Then timer.Stop()
                 If TypeOf reply Is DialogResult Then
                     modal.DialogResult = DirectCast(reply, DialogResult)
                 Else
@@ -69,11 +69,14 @@ Module Program
     End Function
 
     ''' <summary>
-    ''' Starts the program with the given command line and returns it running.
+    ''' Starts the program with the given command line and returns it running. The working
+    ''' directory is its HOME too, where it keeps My.Settings.
     ''' </summary>
     Function Start(workDir As String, arguments As String) As Process
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SwithMail.exe")
-        Return Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & arguments) With {.WorkingDirectory = workDir, .UseShellExecute = False})
+        Dim info As New ProcessStartInfo("mono", """" & exe & """ " & arguments) With {.WorkingDirectory = workDir, .UseShellExecute = False}
+        info.EnvironmentVariables("HOME") = workDir
+        Return Process.Start(info)
     End Function
 
     ''' <summary>
@@ -119,4 +122,49 @@ Module Mailbox
     Function Unquote(message As String) As String
         Return Text.RegularExpressions.Regex.Replace(message.Replace("=" & vbLf, ""), "=([0-9A-F]{2})", Function(m) ChrW(Convert.ToInt32(m.Groups(1).Value, 16)))
     End Function
+End Module
+
+''' <summary>
+''' The program's windows on the display, as a user sees and clicks them (xwininfo, xdotool).
+''' </summary>
+Module Desktop
+    ''' <summary>
+    ''' The windows on the display, one a line with its name and place (xwininfo -root -tree).
+    ''' </summary>
+    Function Windows() As String
+        Dim info As New ProcessStartInfo("xwininfo", "-root -tree") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using p As Process = Process.Start(info)
+            Return p.StandardOutput.ReadToEnd()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' The line of the window whose name ends with the text, waiting up to ten seconds for it;
+    ''' Nothing when none shows.
+    ''' </summary>
+    Function WaitFor(name As String) As String
+        Dim until As Date = Now.AddSeconds(10)
+        Do
+            Dim line As String = Windows().Split(ControlChars.Lf).FirstOrDefault(Function(l) l.Contains(name & """:"))
+            If line IsNot Nothing Then Return line
+            Threading.Thread.Sleep(250)
+        Loop While Now < until
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Clicks the middle of the window whose name ends with the text.
+    ''' </summary>
+    Sub Click(name As String)
+        Dim place As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(WaitFor(name), "(\d+)x(\d+)\S* +\+(-?\d+)\+(-?\d+)")
+        Dim at As Integer() = Enumerable.Range(1, 4).Select(Function(i) CInt(place.Groups(i).Value)).ToArray()
+        Xdotool("mousemove " & (at(2) + at(0) \ 2) & " " & (at(3) + at(1) \ 2) & " click 1")
+    End Sub
+
+    Sub Xdotool(arguments As String)
+        Using p As Process = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False})
+            p.WaitForExit()
+        End Using
+        Threading.Thread.Sleep(500)
+    End Sub
 End Module

@@ -117,8 +117,7 @@ Public Class SilentSendTests
         Using p As Process = Program.Start(dir, "/s /from a@example.com /to b@example.com /sub " & id & " /b body /l nofolder/mail.log " & Mailbox.Server)
             Assert.NotNull(Mailbox.Find(id))
             Threading.Thread.Sleep(3000)
-            Dim xwininfo As New ProcessStartInfo("xwininfo", "-root -tree") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-            Dim windows As String = Process.Start(xwininfo).StandardOutput.ReadToEnd()
+            Dim windows As String = Desktop.Windows()
             Assert.False(p.HasExited)
             Assert.Contains("""Error - Path to Log File not found."":", windows)
             Assert.Matches("""[^""]*nofolder/mail.log[^""]*""[.]\s+The program will end when this window is closed.", windows)
