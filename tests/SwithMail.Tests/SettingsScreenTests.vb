@@ -95,6 +95,19 @@ Public Class SettingsScreenTests
     End Sub
 
     <Fact>
+    Public Sub ClearAllSettingsEmptiesTheMainFieldsAndLeavesTheRest()
+        OnSettingsScreen(Sub(f)
+                             Fill(f)
+                             f.radGmail.Checked = True
+                             f.btnClearAll.PerformClick()
+                             Dim cleared As String() = Fields(f)
+                             Assert.Equal({"", "", "reply@example.com", "False", "", "", "False", "", "", "False", "utf-8", "True", "True", "", "", "", "", "", "", "", "False",
+                                           "True", "", "", "", "True", "False", "True", "mail.log"}, cleared)
+                             Assert.True(f.radCustom.Checked AndAlso f.txtMailServer.Enabled AndAlso f.cbxMaskPassword.Checked)
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub GenerateCLIStringInEachBranchAndCopyIt()
         Dim shown As List(Of String) = Nothing
         Dim strings As New List(Of String)
