@@ -22,6 +22,25 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ConfigureSettingsOpensTheWizardWithItsImages()
+        Dim images As Image() = Nothing
+        SwithMail.My.MySettings.Default.PathToLastXML = ""
+        Ui.Run(Sub()
+                   Dim main As SwithMail.frmMain = SwithMail.My.MyProject.Forms.frmMain
+                   main.Show()
+                   Ui.Answer(New Action(Of Form)(Sub(f)
+                                                     Dim wizard As SwithMail.frmSetSettings = DirectCast(f, SwithMail.frmSetSettings)
+                                                     images = {wizard.LoadSettingsFromXMLToolStripMenuItem.Image, wizard.GenerateCLIStringToolStripMenuItem.Image, wizard.btnTestSettings.Image,
+                                                               wizard.btnClose.Image, wizard.btnNext.BackgroundImage, wizard.btnPrevious.BackgroundImage, wizard.Icon.ToBitmap()}
+                                                     wizard.Close()
+                                                 End Sub))
+                   main.btnConfSettings.PerformClick()
+                   main.Close()
+               End Sub)
+        Assert.Equal(7, images.Count(Function(i) i IsNot Nothing))
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsTheAssemblysTitleCompanyVersionAndCopyright()
         Dim program As Assembly = GetType(SwithMail.frmMain).Assembly
         Dim labels As String() = Nothing
