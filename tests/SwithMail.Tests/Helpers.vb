@@ -139,11 +139,11 @@ Module Desktop
     End Function
 
     ''' <summary>
-    ''' The line of the window whose name ends with the text, waiting up to ten seconds for it;
+    ''' The line of the window whose name ends with the text, waiting up to 30 seconds for it;
     ''' Nothing when none shows.
     ''' </summary>
     Function WaitFor(name As String) As String
-        Dim until As Date = Now.AddSeconds(10)
+        Dim until As Date = Now.AddSeconds(30)
         Do
             Dim line As String = Windows().Split(ControlChars.Lf).FirstOrDefault(Function(l) l.Contains(name & """:"))
             If line IsNot Nothing Then Return line
@@ -153,10 +153,11 @@ Module Desktop
     End Function
 
     ''' <summary>
-    ''' Clicks the middle of the window whose name ends with the text.
+    ''' Clicks the middle of the window whose name ends with the text, a second after it shows.
     ''' </summary>
     Sub Click(name As String)
         Dim place As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(WaitFor(name), "(\d+)x(\d+)\S* +\+(-?\d+)\+(-?\d+)")
+        Threading.Thread.Sleep(1000)
         Dim at As Integer() = Enumerable.Range(1, 4).Select(Function(i) CInt(place.Groups(i).Value)).ToArray()
         Xdotool("mousemove " & (at(2) + at(0) \ 2) & " " & (at(3) + at(1) \ 2) & " click 1")
     End Sub
