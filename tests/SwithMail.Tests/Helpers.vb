@@ -29,6 +29,22 @@ Module Ui
     End Sub
 
     ''' <summary>
+    ''' Opens the program's main window on a UI thread of the test's own, clicks it, answers the
+    ''' modal window that the click opens with the handler, and returns what that window showed.
+    ''' </summary>
+    Function ClickMainWindow(click As Action(Of SwithMail.frmMain), handler As Action(Of Form)) As List(Of String)
+        Dim shown As List(Of String) = Nothing
+        Run(Sub()
+                Dim main As SwithMail.frmMain = SwithMail.My.MyProject.Forms.frmMain
+                main.Show()
+                shown = Answer(handler)
+                click(main)
+                main.Close()
+            End Sub)
+        Return shown
+    End Function
+
+    ''' <summary>
     ''' Answers the next modal windows that open on this thread, in order: a DialogResult closes
     ''' the window with it, an Action(Of Form) handles it. The list returned gets what each window
     ''' showed: its title and, for a message box, its text.

@@ -25,18 +25,13 @@ Public Class MainWindowTests
     Public Sub ConfigureSettingsOpensTheWizardWithItsImages()
         Dim images As Image() = Nothing
         SwithMail.My.MySettings.Default.PathToLastXML = ""
-        Ui.Run(Sub()
-                   Dim main As SwithMail.frmMain = SwithMail.My.MyProject.Forms.frmMain
-                   main.Show()
-                   Ui.Answer(New Action(Of Form)(Sub(f)
-                                                     Dim wizard As SwithMail.frmSetSettings = DirectCast(f, SwithMail.frmSetSettings)
-                                                     images = {wizard.LoadSettingsFromXMLToolStripMenuItem.Image, wizard.GenerateCLIStringToolStripMenuItem.Image, wizard.btnTestSettings.Image,
-                                                               wizard.btnClose.Image, wizard.btnNext.BackgroundImage, wizard.btnPrevious.BackgroundImage, wizard.Icon.ToBitmap()}
-                                                     wizard.Close()
-                                                 End Sub))
-                   main.btnConfSettings.PerformClick()
-                   main.Close()
-               End Sub)
+        Ui.ClickMainWindow(Sub(main) main.btnConfSettings.PerformClick(),
+                           Sub(f)
+                               Dim wizard As SwithMail.frmSetSettings = DirectCast(f, SwithMail.frmSetSettings)
+                               images = {wizard.LoadSettingsFromXMLToolStripMenuItem.Image, wizard.GenerateCLIStringToolStripMenuItem.Image, wizard.btnTestSettings.Image,
+                                         wizard.btnClose.Image, wizard.btnNext.BackgroundImage, wizard.btnPrevious.BackgroundImage, wizard.Icon.ToBitmap()}
+                               wizard.Close()
+                           End Sub)
         Assert.Equal(7, images.Count(Function(i) i IsNot Nothing))
     End Sub
 
@@ -44,17 +39,12 @@ Public Class MainWindowTests
     Public Sub AboutShowsTheAssemblysTitleCompanyVersionAndCopyright()
         Dim program As Assembly = GetType(SwithMail.frmMain).Assembly
         Dim labels As String() = Nothing
-        Ui.Run(Sub()
-                   Dim main As SwithMail.frmMain = SwithMail.My.MyProject.Forms.frmMain
-                   main.Show()
-                   Ui.Answer(New Action(Of Form)(Sub(f)
-                                                     Dim about As SwithMail.frmAbout = DirectCast(f, SwithMail.frmAbout)
-                                                     labels = {about.Text, about.lblTitle.Text, about.lblCompanyName.Text, about.lblVersion.Text, about.lblCopyright.Text}
-                                                     about.btnOK.PerformClick()
-                                                 End Sub))
-                   main.AboutToolStripMenuItem.PerformClick()
-                   main.Close()
-               End Sub)
+        Ui.ClickMainWindow(Sub(main) main.AboutToolStripMenuItem.PerformClick(),
+                           Sub(f)
+                               Dim about As SwithMail.frmAbout = DirectCast(f, SwithMail.frmAbout)
+                               labels = {about.Text, about.lblTitle.Text, about.lblCompanyName.Text, about.lblVersion.Text, about.lblCopyright.Text}
+                               about.btnOK.PerformClick()
+                           End Sub)
         Dim title As String = program.GetCustomAttribute(Of AssemblyTitleAttribute)().Title
         Assert.Equal({"About " & title, title, program.GetCustomAttribute(Of AssemblyCompanyAttribute)().Company,
                       "Version " & program.GetName().Version.ToString(), program.GetCustomAttribute(Of AssemblyCopyrightAttribute)().Copyright}, labels)
@@ -64,13 +54,13 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ExitAndCloseEndTheProgram()
-        For Each pick As Func(Of SwithMail.frmMain, ToolStripItem) In {Function(m As SwithMail.frmMain) m.ExitToolStripMenuItem, Function(m As SwithMail.frmMain) Nothing}
+        For Each click As Action(Of SwithMail.frmMain) In {Sub(m As SwithMail.frmMain) m.ExitToolStripMenuItem.PerformClick(), Sub(m As SwithMail.frmMain) m.btnClose.PerformClick()}
             Ui.Run(Sub()
                        Dim main As SwithMail.frmMain = SwithMail.My.MyProject.Forms.frmMain
                        Dim timer As New Timer With {.Interval = 300, .Enabled = True}
                        AddHandler timer.Tick, Sub()
                                                   timer.Stop()
-                                                  If pick(main) Is Nothing Then main.btnClose.PerformClick() Else pick(main).PerformClick()
+                                                  click(main)
                                               End Sub
                        ' The program's message loop, which ends when its main form closes.
                        Application.Run(main)

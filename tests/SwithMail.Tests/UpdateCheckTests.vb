@@ -27,16 +27,11 @@ Public Class UpdateCheckTests
         End If
         Dim shown As List(Of String) = Nothing
         Try
-            Ui.Run(Sub()
-                       Dim main As SwithMail.frmMain = SwithMail.My.MyProject.Forms.frmMain
-                       main.Show()
-                       shown = Ui.Answer(New Action(Of Form)(Sub(f)
-                                                                 If TypeOf f Is SwithMail.frmUpdateAvailable Then onUpdateForm(DirectCast(f, SwithMail.frmUpdateAvailable))
-                                                                 f.Close()
-                                                             End Sub))
-                       main.CheckForUpdatesToolStripMenuItem.PerformClick()
-                       main.Close()
-                   End Sub)
+            shown = Ui.ClickMainWindow(Sub(main) main.CheckForUpdatesToolStripMenuItem.PerformClick(),
+                                       Sub(f)
+                                           If TypeOf f Is SwithMail.frmUpdateAvailable Then onUpdateForm(DirectCast(f, SwithMail.frmUpdateAvailable))
+                                           f.Close()
+                                       End Sub)
         Finally
             If server IsNot Nothing Then server.Kill()
         End Try
