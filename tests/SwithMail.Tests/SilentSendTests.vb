@@ -14,8 +14,8 @@ Public Class SilentSendTests
         Dim dir As String = Program.NewWorkDir()
         File.WriteAllText(Path.Combine(dir, "report.txt"), "attached content")
         Dim id As String = Token()
-        Dim code As Integer = Program.Run(dir, "/s /from sender@example.com /name ""Sender %Param1%"" /to ""one@example.com; two@example.com"" /cc cc@example.com /bcc bcc@example.com " &
-                                          "/rt reply@example.com /sub """ & id & " %Param1% %computername%"" /b ""Body %Param1%"" /p1 PONE /a report.txt /priority high /rr /mid " & Mailbox.Server)
+        Dim code As Integer = Program.Run(dir, "/s /from sender@example.com /name ""Sender %Param1%"" /to ""one@example.com; two@example.com"" /cc=cc@example.com /bcc bcc@example.com " &
+                                          "/rt:reply@example.com /sub """ & id & " %Param1% %computername%"" /b ""Body: %Param1%"" /p1 PONE /a report.txt /priority high /rr /mid " & Mailbox.Server)
         Assert.Equal(0, code)
         Dim message As String = Mailbox.Find(id)
         Assert.NotNull(message)
@@ -26,7 +26,7 @@ Public Class SilentSendTests
         Assert.DoesNotContain("Bcc:", message)
         Assert.Contains("Reply-To: reply@example.com", message)
         Assert.Contains("Subject: " & id & " PONE " & Environment.MachineName, message)
-        Assert.Contains("Body PONE", message)
+        Assert.Contains("Body: PONE", message)
         Assert.Contains("filename=report.txt", message)
         Assert.Contains(Convert.ToBase64String(Encoding.ASCII.GetBytes("attached content")), message)
         Assert.Contains("X-priority: 1 (Highest)", message)

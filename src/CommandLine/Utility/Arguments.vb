@@ -48,7 +48,9 @@ Public Class Arguments
 
         Parameters = New StringDictionary
 
-        Dim Switch As Regex = New Regex("^-{1,2}|^/", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
+        ' The "=" or ":" splits only the first one after a switch, so a value such as "C:\a.txt"
+        ' or "Re: news" stays whole.
+        Dim Switch As Regex = New Regex("^-{1,2}|^/|(?<=^[-/][^=:]*)[=:]", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
         Dim Remover As Regex = New Regex("^['""]?(.*?)['""]?$", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
 
         Dim Parameter As String = Nothing
