@@ -670,10 +670,9 @@ Public Class frmMain
                 xmlDoc.Load(CLI_XML)
                 Dim nodelist As Object
                 nodelist = xmlDoc.GetElementsByTagName("SwithMailSettings")
-                ' Without a SwithMailSettings element the method returns here, before any send and
-                ' before the Environment.Exit below.
+                ' Without a SwithMailSettings element nothing is sent and the program exits with 1.
                 If nodelist.count = 0 Then
-                    Exit Sub
+                    Environment.Exit(1)
                 End If
                 nodelist = xmlDoc.GetElementsByTagName("FromName")
                 For Each node As XmlElement In nodelist
@@ -1096,11 +1095,13 @@ ByVal num_backups As Integer)
         Catch ex As Exception
 
             ' Any logging failure shows the message window and waits on it; the program ends when it
-            ' is closed, by its OK button, by its countdown or by the user.
+            ' is closed, by its OK button, by its countdown or by the user, with retCode as its exit
+            ' code.
             frmMsgBox.TextToShow = ex.Message & vbNewLine & vbNewLine & "The program will end when this window is closed."
             frmMsgBox.TitleToShow = "Error - Path to Log File not found."
+            Environment.ExitCode = retCode
             frmMsgBox.ShowDialog()
-            End
+            Environment.Exit(retCode)
         End Try
 
     End Sub

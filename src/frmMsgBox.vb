@@ -4,7 +4,7 @@ Public Class frmMsgBox
     Public TextToShow As String = ""
     Public TitleToShow As String = ""
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        End
+        Environment.Exit(Environment.ExitCode)
     End Sub
 
     Private Sub frmMsgBox_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -35,7 +35,7 @@ Public Class frmMsgBox
     ''' application, not just this form.
     ''' </summary>
     Private Shared Sub OnTimedEvent(source As Object, e As ElapsedEventArgs)
-        End
+        Environment.Exit(Environment.ExitCode)
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick

@@ -108,6 +108,12 @@ Public Class SilentSendTests
             Assert.Null(Mailbox.Find(id, 2))
             Assert.Matches("^\S+ \S+ - Failure - SendTo: .* - Subject: """ & id & """.* - \S.*", File.ReadAllText(Path.Combine(dir, "failed.log")))
         Next
+        ' A file that is not a settings file ends the run too.
+        Dim notSettings As String = Program.NewWorkDir()
+        Dim notSent As String = Token()
+        File.WriteAllText(Path.Combine(notSettings, "other.xml"), "<Settings><To>b@example.com</To></Settings>")
+        Assert.Equal(1, Program.Run(notSettings, "/s /x other.xml /from a@example.com /to b@example.com /sub " & notSent & " " & Mailbox.Server))
+        Assert.Null(Mailbox.Find(notSent, 2))
     End Sub
 
     <Fact>
@@ -123,6 +129,15 @@ Public Class SilentSendTests
             Assert.Matches("""[^""]*nofolder/mail.log[^""]*""[.]\s+The program will end when this window is closed.", windows)
             ' The countdown (frmMsgBox.SecondsToWait, 10 seconds) ends the program.
             Assert.True(p.WaitForExit(15000))
+            Assert.Equal(0, p.ExitCode)
+        End Using
+        ' After a failed send, its OK button ends the program with the failure's exit code.
+        Using p As Process = Program.Start(dir, "/s /from a@example.com /to ""not an address"" /sub " & id & " /b body /l nofolder/mail.log " & Mailbox.Server)
+            Assert.NotNull(Desktop.WaitFor("""Error - Path to Log File not found."))
+            Threading.Thread.Sleep(1000)
+            Desktop.Xdotool("key Return")
+            Assert.True(p.WaitForExit(5000))
+            Assert.Equal(1, p.ExitCode)
         End Using
     End Sub
 End Class
