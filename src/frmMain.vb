@@ -514,7 +514,6 @@ Public Class frmMain
             End With
 
             smtp.Send(mail)
-            mail.Dispose()
             retCode = 0
 
         Catch ex As Exception
@@ -534,7 +533,8 @@ Public Class frmMain
             End If
             retCode = 1
         Finally
-
+            mail.Dispose()
+            smtp.Dispose()
         End Try
         If Not LogPath = "" Then
             Dim LogText As String = "Success"
