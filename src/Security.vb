@@ -62,7 +62,7 @@ Public Class Security
             Return encoding.GetString(ms.ToArray())
 
         Catch ex As Exception
-            Return ex.Message
+            Throw
         End Try
 
     End Function

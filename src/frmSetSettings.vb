@@ -577,11 +577,15 @@ Public Class frmSetSettings
                 Dim i As Integer = 1
 
                 ' Nodes fill the four attachment boxes in document order, and a fifth or later
-                ' node is ignored. A box with no matching node keeps its current text.
+                ' node is ignored. The first node empties boxes 2 to 4, which CreateXML writes only
+                ' when filled, so a box with no matching node ends empty.
                 elemList = doc.GetElementsByTagName("AttachmentPath")
                 For Each elem As Xml.XmlElement In elemList
                     If i = 1 Then
                         txtAttachment.Text = elem.InnerText
+                        txtAttachment2.Text = ""
+                        txtAttachment3.Text = ""
+                        txtAttachment4.Text = ""
                     ElseIf i = 2 Then
                         txtAttachment2.Text = elem.InnerText
                     ElseIf i = 3 Then
@@ -629,7 +633,10 @@ Public Class frmSetSettings
 
                 ' A Log element turns logging on. Its text is either "True", meaning the default
                 ' path, or a file path. The test ignores case, so a path spelled "true" is read as
-                ' the default.
+                ' the default. CreateXML writes no Log element when logging is off, so logging
+                ' starts off here.
+                cbxLog.Checked = False
+                txtLogPath.Text = ""
                 elemList = doc.GetElementsByTagName("Log")
                 For Each elem As Xml.XmlElement In elemList
                     cbxLog.Checked = True

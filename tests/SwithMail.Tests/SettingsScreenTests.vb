@@ -87,11 +87,22 @@ Public Class SettingsScreenTests
                              Assert.True(f.cbxUseXML.Checked)
                              Assert.Equal(file, f.txtXMLPath.Text)
 
-                             shown = Ui.Answer(DialogResult.OK)
+                             shown = Ui.Answer(DialogResult.OK, DialogResult.OK)
                              CallPrivate(f, "sLoadXML", other)
                              Assert.Equal(saved, Fields(f))
+
+                             ' A file with one attachment, which CreateXML writes as one AttachmentPath.
+                             System.IO.File.WriteAllText(other, "<SwithMailSettings><AttachmentPath>only.txt</AttachmentPath></SwithMailSettings>")
+                             CallPrivate(f, "sLoadXML", other)
+                             Assert.Equal({"only.txt", "", "", ""}, {f.txtAttachment.Text, f.txtAttachment2.Text, f.txtAttachment3.Text, f.txtAttachment4.Text})
+
+                             ' A stored password that does not decrypt is reported, not loaded.
+                             System.IO.File.WriteAllText(other, "<SwithMailSettings><ObscurePassword>True</ObscurePassword><Password>not base64</Password></SwithMailSettings>")
+                             CallPrivate(f, "sLoadXML", other)
+                             Assert.Equal("pa55word", f.txtPassword.Text)
                          End Sub)
-        Assert.Equal("Not a SwithMail settings file.: This doesn't look like a a swithmail settings file.", shown.Single().Split(ControlChars.Lf)(0).TrimEnd())
+        Assert.Equal("Not a SwithMail settings file.: This doesn't look like a a swithmail settings file.", shown(0).Split(ControlChars.Lf)(0).TrimEnd())
+        Assert.Equal(2, shown.Count)
     End Sub
 
     <Fact>
