@@ -214,7 +214,7 @@ Public Class frmSetSettings
     Private Sub sFieldsEnabled(ByVal TrueOrFalse As Boolean)
         Me.Enabled = TrueOrFalse
 
-        btnPrevious.Enabled = TrueOrFalse
+        btnPrevious.Enabled = TrueOrFalse And Not TabControl1.SelectedTab Is TabPage1
         TabControl1.Enabled = TrueOrFalse
         txtFromName.Enabled = TrueOrFalse
         txtFromEmailAddress.Enabled = TrueOrFalse
