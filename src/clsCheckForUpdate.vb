@@ -42,11 +42,12 @@ Class clsCheckForUpdate
                 bytesToRead -= n
             End While
             ' Create FileStream to Write inBuf to Disk
-            Dim fstr As New FileStream("version.txt", FileMode.OpenOrCreate, FileAccess.Write)
+            Dim fstr As New FileStream("version.txt", FileMode.Create, FileAccess.Write)
             ' Write inBuf to Disk Using fstr (FileStream)
             fstr.Write(inBuf, 0, bytesRead)
 
             ReadStream.Close()
+            response.Close()
             fstr.Close()
 
             'read file for latest version
@@ -64,7 +65,7 @@ Class clsCheckForUpdate
             End If
 
             'if latest > version
-            If LatestVersion > Application.ProductVersion Then
+            If New Version(LatestVersion) > New Version(Application.ProductVersion) Then
                 Downuri = "http://sourceforge.net/projects/swithmail/files/ver%20" & parts(0) & "." & parts(1) & "/" & "SwithMailv" & LatestVersion.Replace(".", "") & ".zip/download"
                 UpdateAvail = True
                 'prompt user with message that there is a new version

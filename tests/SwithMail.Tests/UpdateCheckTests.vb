@@ -51,8 +51,11 @@ Public Class UpdateCheckTests
     <Fact>
     Public Sub SameVersionHasNoUpdate()
         Dim site As String = Program.NewWorkDir()
-        File.WriteAllText(Path.Combine(site, "version.html"), GetType(SwithMail.frmMain).Assembly.GetName().Version.ToString())
-        Assert.Equal({"Update: There are no new updates available."}, CheckForUpdates(site))
+        ' Also when the file ends with a line end: versions compare as numbers, not as text.
+        For Each ending As String In {"", vbLf}
+            File.WriteAllText(Path.Combine(site, "version.html"), GetType(SwithMail.frmMain).Assembly.GetName().Version.ToString() & ending)
+            Assert.Equal({"Update: There are no new updates available."}, CheckForUpdates(site))
+        Next
     End Sub
 
     <Fact>
