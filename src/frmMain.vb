@@ -12,7 +12,7 @@ Public Class frmMain
     ''' True when /silent, /s or /q was given. Load then sends the mail and exits without showing
     ''' the form.
     ''' </summary>
-    Public ShowSetSettings As Boolean = False
+    Public SilentMode As Boolean = False
     Public CLI_XML As String = ""
     Public CLI_ToAddress As String = ""
     Public CLI_FromAddress As String = ""
@@ -62,10 +62,10 @@ Public Class frmMain
     Dim LogFileSize As Integer = 131072
     Dim cryptoHelper As New Security
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Must run before the branch below, which depends on ShowSetSettings set here.
+        ' Must run before the branch below, which depends on SilentMode set here.
         ArgParse(System.Environment.GetCommandLineArgs)
 
-        If ShowSetSettings = True Then ' silent mode
+        If SilentMode = True Then ' silent mode
             sSendSilentEmailFromCLI()
         Else     ' normal form to show
             CheckForUpdatesToolStripMenuItem.Image = My.Resources.Updates
@@ -308,7 +308,7 @@ Public Class frmMain
         End If
         '///////////////////////////////////////////////////////
         If (Not (CLI("silent") Is Nothing) Or Not (CLI("s") Is Nothing) Or Not (CLI("q") Is Nothing)) Then
-            ShowSetSettings = True
+            SilentMode = True
         End If
     End Sub
     Private Sub ShowMsgBox()
@@ -527,7 +527,7 @@ Public Class frmMain
                 strError = newstr
             End If
             ' In silent mode the error is only logged, unless /test was given.
-            If (ShowSetSettings = False Or CLI_TEST = "true") Then
+            If (SilentMode = False Or CLI_TEST = "true") Then
                 Beep()
                 MsgBox(strError & vbNewLine & vbNewLine & "Check all settings and try again.", vbOKOnly, "umm.. something went wrong...")
             End If

@@ -13,9 +13,9 @@ Public Class frmSetSettings
     Private cryptoHelper As New Security 'Used for encryption / decryption.
 
     Private Sub frmSetSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' All setup below runs only when frmMain.ShowSetSettings is False. Otherwise the form
+        ' All setup below runs only when frmMain.SilentMode is False. Otherwise the form
         ' opens in its designer state.
-        If frmMain.ShowSetSettings = False Then
+        If frmMain.SilentMode = False Then
             ' Read once by frmSetSettings_Activated, which moves to the first tab and then clears
             ' the flag.
             Me.Loading = True
@@ -790,7 +790,7 @@ Public Class frmSetSettings
         Me.Close()
     End Sub
 
-    Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadSettings.Click
+    Private Sub btnLoadSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadSettings.Click
         sLoadSettingsFromXML()
     End Sub
 
@@ -1013,7 +1013,7 @@ Public Class frmSetSettings
     ''' Ticking this only unlocks the path. sGenerateCLIString also needs a non-empty path before it
     ''' switches to XML mode.
     ''' </summary>
-    Private Sub cbxUseXML_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxUseXML.CheckedChanged
+    Private Sub cbxUseXML_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxUseXML.CheckedChanged
         If cbxUseXML.Checked = True Then
             txtXMLPath.Enabled = True
             btnOpenXML.Enabled = True
