@@ -16,7 +16,7 @@ Class clsCheckForUpdate
 
             ' The URL of the file that holds the latest version, from the application settings
             Dim strURL As String = My.Settings.UpdateCheckURL
-            Dim request As HttpWebRequest = HttpWebRequest.Create(strURL.ToString)
+            Dim request As HttpWebRequest = HttpWebRequest.Create(strURL)
             Dim response As HttpWebResponse = request.GetResponse()
 
             Dim ReadStream As Stream

@@ -430,7 +430,7 @@ Public Class frmMain
                         If Not item.Replace(" ", "") = "" Then
                             ' Any "*" in an entry switches to folder matching through
                             ' fGetAllFiles; a pattern that matches nothing adds no attachment.
-                            If item.ToString.Contains("*") Then             ' if filename contains a "*" then assume wildcard mode to add multiple files
+                            If item.Contains("*") Then             ' if filename contains a "*" then assume wildcard mode to add multiple files
                                 attList = fGetAllFiles(item)
                                 For Each attfile As String In attList
                                     ' The MIME type comes from the pattern's extension, not from
@@ -552,7 +552,7 @@ Public Class frmMain
                 ' at logging time.
                 For Each item As String In arrAtt
                     If Not item.Replace(" ", "") = "" Then
-                        If item.ToString.Contains("*") Then             ' if filename contains a "*" then assume wildcard mode to add multiple files
+                        If item.Contains("*") Then             ' if filename contains a "*" then assume wildcard mode to add multiple files
                             attList = fGetAllFiles(item)
                             For Each attfile As String In attList
                                 Dim fileExt As String = System.IO.Path.GetExtension(item)
@@ -899,12 +899,12 @@ Public Class frmMain
         strEmailSubject = Regex.Replace(strEmailSubject, Regex.Escape("%now%"), Now.ToString(), RegexOptions.IgnoreCase)
         strEmailBody = Regex.Replace(strEmailBody, Regex.Escape("%now%"), Now.ToString(), RegexOptions.IgnoreCase)
         strFromName = Regex.Replace(strFromName, Regex.Escape("%now%"), Now.ToString(), RegexOptions.IgnoreCase)
-        strEmailSubject = Regex.Replace(strEmailSubject, Regex.Escape("%computername%"), Environment.MachineName.ToString(), RegexOptions.IgnoreCase)
-        strEmailBody = Regex.Replace(strEmailBody, Regex.Escape("%computername%"), Environment.MachineName.ToString(), RegexOptions.IgnoreCase)
-        strFromName = Regex.Replace(strFromName, Regex.Escape("%computername%"), Environment.MachineName.ToString(), RegexOptions.IgnoreCase)
-        strEmailSubject = Regex.Replace(strEmailSubject, Regex.Escape("%username%"), Environment.UserName.ToString(), RegexOptions.IgnoreCase)
-        strEmailBody = Regex.Replace(strEmailBody, Regex.Escape("%username%"), Environment.UserName.ToString(), RegexOptions.IgnoreCase)
-        strFromName = Regex.Replace(strFromName, Regex.Escape("%username%"), Environment.UserName.ToString(), RegexOptions.IgnoreCase)
+        strEmailSubject = Regex.Replace(strEmailSubject, Regex.Escape("%computername%"), Environment.MachineName, RegexOptions.IgnoreCase)
+        strEmailBody = Regex.Replace(strEmailBody, Regex.Escape("%computername%"), Environment.MachineName, RegexOptions.IgnoreCase)
+        strFromName = Regex.Replace(strFromName, Regex.Escape("%computername%"), Environment.MachineName, RegexOptions.IgnoreCase)
+        strEmailSubject = Regex.Replace(strEmailSubject, Regex.Escape("%username%"), Environment.UserName, RegexOptions.IgnoreCase)
+        strEmailBody = Regex.Replace(strEmailBody, Regex.Escape("%username%"), Environment.UserName, RegexOptions.IgnoreCase)
+        strFromName = Regex.Replace(strFromName, Regex.Escape("%username%"), Environment.UserName, RegexOptions.IgnoreCase)
 
         If CLI_Enc <> "" Then strEnc = CLI_Enc
 

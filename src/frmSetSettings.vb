@@ -145,14 +145,14 @@ Public Class frmSetSettings
             SaveFileDialog1.FileName = "SwithMailSettings" ' Default file name
 
             If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                CreateXML(SaveFileDialog1.FileName.ToString)
+                CreateXML(SaveFileDialog1.FileName)
                 ' These run only when CreateXML did not throw, so a failed write leaves the XML
                 ' settings as they were.
                 cbxUseXML.Checked = True
-                txtXMLPath.Text = SaveFileDialog1.FileName.ToString
+                txtXMLPath.Text = SaveFileDialog1.FileName
 
                 ' The startup prompt in frmSetSettings_Load offers this path next time.
-                My.Settings.PathToLastXML = SaveFileDialog1.FileName.ToString()
+                My.Settings.PathToLastXML = SaveFileDialog1.FileName
 
                 MsgBox("XML file successfully saved!", MsgBoxStyle.OkOnly, "XML file saved")
             End If
@@ -173,7 +173,7 @@ Public Class frmSetSettings
             sLoadXML(OpenFileDialog1.FileName)
             ' Stored even when sLoadXML rejects the file, because sLoadXML reports its own errors
             ' and does not pass them back.
-            My.Settings.PathToLastXML = OpenFileDialog1.FileName.ToString()
+            My.Settings.PathToLastXML = OpenFileDialog1.FileName
         End If
     End Sub
 
@@ -739,13 +739,13 @@ Public Class frmSetSettings
         emailBody = System.Text.RegularExpressions.Regex.Replace(emailBody, System.Text.RegularExpressions.Regex.Escape("%now%"), Now.ToString(), System.Text.RegularExpressions.RegexOptions.IgnoreCase)
         fromName = System.Text.RegularExpressions.Regex.Replace(fromName, System.Text.RegularExpressions.Regex.Escape("%now%"), Now.ToString(), System.Text.RegularExpressions.RegexOptions.IgnoreCase)
 
-        emailSubject = System.Text.RegularExpressions.Regex.Replace(emailSubject, System.Text.RegularExpressions.Regex.Escape("%computername%"), System.Environment.MachineName.ToString(), System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-        emailBody = System.Text.RegularExpressions.Regex.Replace(emailBody, System.Text.RegularExpressions.Regex.Escape("%computername%"), System.Environment.MachineName.ToString(), System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-        fromName = System.Text.RegularExpressions.Regex.Replace(fromName, System.Text.RegularExpressions.Regex.Escape("%computername%"), System.Environment.MachineName.ToString(), System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        emailSubject = System.Text.RegularExpressions.Regex.Replace(emailSubject, System.Text.RegularExpressions.Regex.Escape("%computername%"), System.Environment.MachineName, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        emailBody = System.Text.RegularExpressions.Regex.Replace(emailBody, System.Text.RegularExpressions.Regex.Escape("%computername%"), System.Environment.MachineName, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        fromName = System.Text.RegularExpressions.Regex.Replace(fromName, System.Text.RegularExpressions.Regex.Escape("%computername%"), System.Environment.MachineName, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
 
-        emailSubject = System.Text.RegularExpressions.Regex.Replace(emailSubject, System.Text.RegularExpressions.Regex.Escape("%username%"), System.Environment.UserName.ToString(), System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-        emailBody = System.Text.RegularExpressions.Regex.Replace(emailBody, System.Text.RegularExpressions.Regex.Escape("%username%"), System.Environment.UserName.ToString(), System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-        fromName = System.Text.RegularExpressions.Regex.Replace(fromName, System.Text.RegularExpressions.Regex.Escape("%username%"), System.Environment.UserName.ToString(), System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        emailSubject = System.Text.RegularExpressions.Regex.Replace(emailSubject, System.Text.RegularExpressions.Regex.Escape("%username%"), System.Environment.UserName, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        emailBody = System.Text.RegularExpressions.Regex.Replace(emailBody, System.Text.RegularExpressions.Regex.Escape("%username%"), System.Environment.UserName, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        fromName = System.Text.RegularExpressions.Regex.Replace(fromName, System.Text.RegularExpressions.Regex.Escape("%username%"), System.Environment.UserName, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
 
         'If user wants specify different username than the 'from' email address.
         If cbxDifUsername.Checked = False Then username = ""
@@ -872,7 +872,7 @@ Public Class frmSetSettings
         OpenFileDialog1.Filter = "All files (*.*)|*.*"
 
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Me.txtAttachment.Text = OpenFileDialog1.FileName.ToString()
+            Me.txtAttachment.Text = OpenFileDialog1.FileName
             Me.TabControl1.SelectedTab = TabPage2
             Me.txtAttachment.Focus()
 
@@ -887,7 +887,7 @@ Public Class frmSetSettings
         OpenFileDialog1.Filter = "All files (*.*)|*.*"
 
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Me.txtAttachment2.Text = OpenFileDialog1.FileName.ToString()
+            Me.txtAttachment2.Text = OpenFileDialog1.FileName
             Me.TabControl1.SelectedTab = TabPage2
             Me.txtAttachment2.Focus()
         End If
@@ -902,7 +902,7 @@ Public Class frmSetSettings
         OpenFileDialog1.Filter = "All files (*.*)|*.*"
 
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Me.txtAttachment3.Text = OpenFileDialog1.FileName.ToString()
+            Me.txtAttachment3.Text = OpenFileDialog1.FileName
             Me.TabControl1.SelectedTab = TabPage2
             Me.txtAttachment3.Focus()
         End If
@@ -917,7 +917,7 @@ Public Class frmSetSettings
         OpenFileDialog1.Filter = "All files (*.*)|*.*"
 
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Me.txtAttachment4.Text = OpenFileDialog1.FileName.ToString()
+            Me.txtAttachment4.Text = OpenFileDialog1.FileName
             Me.TabControl1.SelectedTab = TabPage2
             Me.txtAttachment4.Focus()
         End If
@@ -931,7 +931,7 @@ Public Class frmSetSettings
         OpenFileDialog1.Filter = "All files (*.*)|*.*"
 
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Me.txtBodyTextFile.Text = OpenFileDialog1.FileName.ToString()
+            Me.txtBodyTextFile.Text = OpenFileDialog1.FileName
             Me.TabControl1.SelectedTab = TabPage3
             Me.txtBodyTextFile.Focus()
         End If
@@ -948,7 +948,7 @@ Public Class frmSetSettings
         OpenFileDialog1.Filter = "xml (*.xml)|*.xml"
 
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Me.txtXMLPath.Text = OpenFileDialog1.FileName.ToString()
+            Me.txtXMLPath.Text = OpenFileDialog1.FileName
             Me.TabControl1.SelectedTab = TabPage4
             Me.txtXMLPath.Focus()
         End If
@@ -1069,7 +1069,7 @@ Public Class frmSetSettings
         OpenFileDialog1.Filter = "txt (*.txt)|*.txt"
 
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Me.txtLogPath.Text = OpenFileDialog1.FileName.ToString()
+            Me.txtLogPath.Text = OpenFileDialog1.FileName
             Me.TabControl1.SelectedTab = TabPage4
             Me.txtLogPath.Focus()
         End If
