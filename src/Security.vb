@@ -58,8 +58,7 @@ Public Class Security
             cs.Write(inputByteArray, 0, inputByteArray.Length)
             cs.FlushFinalBlock()
 
-            Dim encoding As System.Text.Encoding = System.Text.Encoding.UTF8
-            Return encoding.GetString(ms.ToArray())
+            Return Encoding.UTF8.GetString(ms.ToArray())
 
         Catch ex As Exception
             Throw

@@ -42,7 +42,7 @@ Public Class frmMain
     Public CLI_TEST As String = ""
     Public CLI_RequestReceipt As String = ""
     Public CLI_DontReplaceNewLine As String = ""
-    Public CLI_Enc
+    Public CLI_Enc As String = ""
     Public CLI_Log As String = ""
     Public CLI_Priority As String = ""
     Public CLI_MessageID As String = ""
@@ -322,15 +322,11 @@ Public Class frmMain
     Sub SendMail(ByVal strTo As String, ByVal strCC As String, ByVal strBCC As String, ByVal strReplyTo As String, ByVal strAttachment As String, ByVal strFromAddress As String, ByVal strUsername As String, ByVal strPassword As String, ByVal strFromName As String, ByVal boolEnableSSL As Boolean, ByVal strSMTPServer As String, ByVal strServerPort As String, ByVal strSubject As String, ByVal strBody As String, ByVal HTMLEmail As Boolean, ByVal enc As String, ByVal RequestReceipt As Boolean, ByVal DontReplaceNewLine As Boolean, ByVal TestSettings As Boolean, ByVal LogPath As String, ByVal priority As String, ByVal messageid As Boolean)
 
         Dim strError As String = ""
-        Dim strEmailTo As String = strTo
-        Dim strEmailCC As String = strCC
-        Dim strEmailBCC As String = strBCC
-        Dim strEmailReplyTo As String = strReplyTo
 
         Dim delimiters As String() = {";", ","}
-        Dim arrTo As String() = strEmailTo.Split(delimiters, StringSplitOptions.RemoveEmptyEntries)
-        Dim arrCC As String() = strEmailCC.Split(delimiters, StringSplitOptions.RemoveEmptyEntries)
-        Dim arrBCC As String() = strEmailBCC.Split(delimiters, StringSplitOptions.RemoveEmptyEntries)
+        Dim arrTo As String() = strTo.Split(delimiters, StringSplitOptions.RemoveEmptyEntries)
+        Dim arrCC As String() = strCC.Split(delimiters, StringSplitOptions.RemoveEmptyEntries)
+        Dim arrBCC As String() = strBCC.Split(delimiters, StringSplitOptions.RemoveEmptyEntries)
 
         Dim delimiters2 As String() = {"|"}
         ' Attachments are separated by "|", the same separator the XML reader uses to join several
@@ -523,8 +519,7 @@ Public Class frmMain
             Else
                 ' Only a message containing this exact phrase, trailing spaces included, gets the
                 ' credentials hint; every other message is kept as it is.
-                Dim newstr As String = ex.Message.Replace(" Learn more at                              ", vbNewLine & vbNewLine & "Check your username and password.")
-                strError = newstr
+                strError = ex.Message.Replace(" Learn more at                              ", vbNewLine & vbNewLine & "Check your username and password.")
             End If
             ' In silent mode the error is only logged, unless /test was given.
             If (SilentMode = False Or CLI_TEST = "true") Then
@@ -542,8 +537,8 @@ Public Class frmMain
                 LogText = "Failure"
             End If
             Dim NewLogLine As String = Now.ToString & " - " & LogText
-            NewLogLine = NewLogLine & " - SendTo: """ & strEmailTo & """ - CC: """ & strEmailCC & """"
-            NewLogLine = NewLogLine & " - BCC: """ & strEmailBCC & """ - Subject: """ & strSubject & """"
+            NewLogLine = NewLogLine & " - SendTo: """ & strTo & """ - CC: """ & strCC & """"
+            NewLogLine = NewLogLine & " - BCC: """ & strBCC & """ - Subject: """ & strSubject & """"
             If Not (strAttachment = "") Then
                 Dim LogAttName As String = ""
                 NewLogLine = NewLogLine & " - Attachments: """
@@ -555,12 +550,10 @@ Public Class frmMain
                         If item.Contains("*") Then             ' if filename contains a "*" then assume wildcard mode to add multiple files
                             attList = fGetAllFiles(item)
                             For Each attfile As String In attList
-                                Dim fileExt As String = System.IO.Path.GetExtension(item)
                                 LogAttName = System.IO.Path.GetFileName(attfile)
                                 NewLogLine = NewLogLine & LogAttName & ", "
                             Next
                         Else
-                            Dim fileExt As String = System.IO.Path.GetExtension(item)
                             LogAttName = System.IO.Path.GetFileName(item)
                             NewLogLine = NewLogLine & LogAttName & ", "
                         End If
@@ -612,11 +605,8 @@ Public Class frmMain
             Dim file_name As String = file_SearchPath_And_Extension.Substring(file_SearchPath_And_Extension.LastIndexOf("\") + 1, nbr_of_char)
             'Create Directory Info object for the top folder.        
             Dim dir As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(file_Search_Path)
-            'Creates A Bool with .Exists
-            Dim bool As Boolean = dir.Exists
-            If bool = True Then
-                Dim d As New IO.DirectoryInfo(file_Search_Path)
-                Dim Files As IO.FileInfo() = d.GetFiles()
+            If dir.Exists Then
+                Dim Files As IO.FileInfo() = dir.GetFiles()
                 Dim file As IO.FileInfo
                 For Each file In Files
                     If System.IO.Path.GetExtension(file.Name) = file_name_extension Then

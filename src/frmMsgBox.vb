@@ -14,10 +14,6 @@ Public Class frmMsgBox
         t.Interval = SecondsToWait * 1000
         t.Enabled = True
         t.Start()
-        Dim x As New Timers.Timer()
-        x.Interval = 1000
-        x.Enabled = True
-        x.Start()
 
         If Not TitleToShow = "" Then Me.Text = TitleToShow
 
