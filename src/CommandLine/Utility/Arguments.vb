@@ -82,7 +82,6 @@ Public Class Arguments
                     End If
 
                     ' else Error: no parameter waiting for a value (skipped)
-                    Exit Select
                 Case 2
                     ' The last parameter is still waiting. 
                     ' With no value, set it to true.
@@ -91,7 +90,6 @@ Public Class Arguments
                     End If
 
                     Parameter = Parts(1)
-                    Exit Select
                 Case 3
                     ' The last parameter is still waiting. 
                     ' With no value, set it to true.
@@ -108,7 +106,6 @@ Public Class Arguments
                     End If
 
                     Parameter = Nothing
-                    Exit Select
             End Select
         Next
 
