@@ -23,7 +23,7 @@ Class clsCheckForUpdate
             ' Get Response Stream and store in ReadStream
             ReadStream = response.GetResponseStream()
             ' Create Byte Array to hold the Response
-            Dim inBuf(100000) As [Byte]
+            Dim inBuf(100000) As Byte
             ' Length to Read from Request
             Dim bytesToRead As Integer = inBuf.Length
             ' Length read from ReadStream

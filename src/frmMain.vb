@@ -658,10 +658,10 @@ Public Class frmMain
                 ' while loading.
                 xmlDoc.XmlResolver = Nothing
                 xmlDoc.Load(CLI_XML)
-                Dim nodelist As Object
+                Dim nodelist As XmlNodeList
                 nodelist = xmlDoc.GetElementsByTagName("SwithMailSettings")
                 ' Without a SwithMailSettings element nothing is sent and the program exits with 1.
-                If nodelist.count = 0 Then
+                If nodelist.Count = 0 Then
                     Environment.Exit(1)
                 End If
                 nodelist = xmlDoc.GetElementsByTagName("FromName")

@@ -454,13 +454,13 @@ Public Class frmSetSettings
             ' refers to.
             doc.XmlResolver = Nothing
             doc.Load(filePath) 'Load the XML file
-            Dim elemList As Object 'An xml temp element
+            Dim elemList As Xml.XmlNodeList 'An xml temp element
 
             ' GetElementsByTagName searches the whole document at any depth. So each block below
             ' matches by tag name whatever the parent is, and when a tag repeats, the last one
             ' wins.
             elemList = doc.GetElementsByTagName("SwithMailSettings") 'See if it's there.
-            If elemList.count = 0 Then
+            If elemList.Count = 0 Then
                 MsgBox("This doesn't look like a a swithmail settings file." & vbNewLine & vbNewLine _
                      & "Make sure you haven't changed the XML element names in the file.", MsgBoxStyle.OkOnly, _
                      "Not a SwithMail settings file.")
