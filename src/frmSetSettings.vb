@@ -157,8 +157,8 @@ Public Class frmSetSettings
                 MsgBox("XML file successfully saved!", MsgBoxStyle.OkOnly, "XML file saved")
             End If
 
-        Catch est As Exception
-            MsgBox(est.Message)
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
