@@ -47,22 +47,17 @@ Public Class Security
         Dim IV As Byte() = {&H12, &H34, &H56, &H78, &H90, &HAB, &HCD, &HEF}
         Dim inputByteArray(strText.Length) As Byte
 
-        Try
-            byKey = System.Text.Encoding.UTF8.GetBytes(Left(sDecrKey, 8))
+        byKey = System.Text.Encoding.UTF8.GetBytes(Left(sDecrKey, 8))
 
-            Dim des As New DESCryptoServiceProvider()
-            inputByteArray = Convert.FromBase64String(strText)
-            Dim ms As New MemoryStream()
-            Dim cs As New CryptoStream(ms, des.CreateDecryptor(byKey, IV), CryptoStreamMode.Write)
+        Dim des As New DESCryptoServiceProvider()
+        inputByteArray = Convert.FromBase64String(strText)
+        Dim ms As New MemoryStream()
+        Dim cs As New CryptoStream(ms, des.CreateDecryptor(byKey, IV), CryptoStreamMode.Write)
 
-            cs.Write(inputByteArray, 0, inputByteArray.Length)
-            cs.FlushFinalBlock()
+        cs.Write(inputByteArray, 0, inputByteArray.Length)
+        cs.FlushFinalBlock()
 
-            Return Encoding.UTF8.GetString(ms.ToArray())
-
-        Catch ex As Exception
-            Throw
-        End Try
+        Return Encoding.UTF8.GetString(ms.ToArray())
 
     End Function
 
